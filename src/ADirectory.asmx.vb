@@ -35,3 +35,34 @@ Public Class ServiceAuthHeaderValidation
         Return True
     End Function
 End Class
+
+Public Class ADirectoryService
+    Inherits WebService
+
+    Public Authentication As ServiceAuthHeader
+
+    Private Function Directorio() As ADirectory.ADirectorySoap
+        Call New ServiceAuthHeaderValidation().Validate(Authentication)
+        Return New ChannelFactory(Of ADirectory.ADirectorySoap)("*").CreateChannel()
+    End Function
+
+    <WebMethod(), SoapHeader("Authentication")>
+    Public Function ValidaUsuario(ByVal usuario As String, ByVal password As String) As Boolean
+        Return Directorio().ValidaUsuario(New ADirectory.ValidaUsuarioRequest With {.usuario = usuario, .password = password}).ValidaUsuarioResult
+    End Function
+
+    <WebMethod(), SoapHeader("Authentication")>
+    Public Function ValidaUsuario_Web(ByVal usuario As String, ByVal password As String) As Boolean
+        Return Directorio().ValidaUsuario_Web(New ADirectory.ValidaUsuario_WebRequest With {.usuario = usuario, .password = password}).ValidaUsuario_WebResult
+    End Function
+
+    <WebMethod(), SoapHeader("Authentication")>
+    Public Function ValidaUsuario_ERP(ByVal usuario As String, ByVal password As String) As Boolean
+        Return Directorio().ValidaUsuario_ERP(New ADirectory.ValidaUsuario_ERPRequest With {.usuario = usuario, .password = password}).ValidaUsuario_ERPResult
+    End Function
+
+    <WebMethod(), SoapHeader("Authentication")>
+    Public Function ObtenerUsuario_AD(ByVal usuario As String) As String
+        Return Directorio().ObtenerUsuario_AD(New ADirectory.ObtenerUsuario_ADRequest With {.usuario = usuario}).ObtenerUsuario_ADResult
+    End Function
+End Class

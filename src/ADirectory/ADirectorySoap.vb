@@ -29,4 +29,44 @@ Namespace ADirectory
         Function ObtenerUsuario_AD(ByVal request As wsmmmonitoreo.ADirectory.ObtenerUsuario_ADRequest) As wsmmmonitoreo.ADirectory.ObtenerUsuario_ADResponse
     End Interface
     
+    <MessageContract(WrapperName:="ValidaUsuario")>
+    Public Class ValidaUsuarioRequest
+        <MessageBodyMember> Public usuario As String
+        <MessageBodyMember> Public password As String
+    End Class
+
+    <MessageContract(WrapperName:="ValidaUsuario_Web")>
+    Public Class ValidaUsuario_WebRequest
+        Inherits ValidaUsuarioRequest
+    End Class
+
+    <MessageContract(WrapperName:="ValidaUsuario_ERP")>
+    Public Class ValidaUsuario_ERPRequest
+        Inherits ValidaUsuarioRequest
+    End Class
+
+    <MessageContract(WrapperName:="ObtenerUsuario_AD")>
+    Public Class ObtenerUsuario_ADRequest
+        <MessageBodyMember> Public usuario As String
+    End Class
+
+    <MessageContract>
+    Public Class ValidaUsuarioResponse
+        <MessageBodyMember> Public ValidaUsuarioResult As Boolean
+    End Class
+
+    <MessageContract>
+    Public Class ValidaUsuario_WebResponse
+        <MessageBodyMember> Public ValidaUsuario_WebResult As Boolean
+    End Class
+
+    <MessageContract>
+    Public Class ValidaUsuario_ERPResponse
+        <MessageBodyMember> Public ValidaUsuario_ERPResult As Boolean
+    End Class
+
+    <MessageContract>
+    Public Class ObtenerUsuario_ADResponse
+        <MessageBodyMember> Public ObtenerUsuario_ADResult As String
+    End Class
 End Namespace
