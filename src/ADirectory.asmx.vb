@@ -1,7 +1,6 @@
 Imports System.Web
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
-Imports x = Microsoft.VisualBasic
 
 Public Class ServiceAuthHeader
     Inherits SoapHeader
