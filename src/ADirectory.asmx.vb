@@ -39,10 +39,11 @@ Public Class ADirectoryService
     Inherits WebService
 
     Public Authentication As ServiceAuthHeader
+    Private Shared Fabrica As New ChannelFactory(Of ADirectory.ADirectorySoap)("*")
 
     Private Function Directorio() As ADirectory.ADirectorySoap
         Call New ServiceAuthHeaderValidation().Validate(Authentication)
-        Return New ChannelFactory(Of ADirectory.ADirectorySoap)("*").CreateChannel()
+        Return Fabrica.CreateChannel()
     End Function
 
     <WebMethod(), SoapHeader("Authentication")>
